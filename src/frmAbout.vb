@@ -1,0 +1,16 @@
+Public Class frmAbout
+
+    Private Sub objLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles objLink.LinkClicked
+        ' The shell opens the URL in the default browser.
+        System.Diagnostics.Process.Start("http://www.toolmaker.example/")
+    End Sub
+
+    Private Sub picDonate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picDonate.Click
+        System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID")
+    End Sub
+
+    Private Sub butOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOK.Click
+        ' Disposing closes the window for good; show a new frmAbout next time.
+        Dispose()
+    End Sub
+End Class

@@ -1,0 +1,40 @@
+' This is the web download module for Currency Converter
+
+Option Strict On
+Imports System.Net
+
+Module modDownload
+
+    ''' <summary>
+    ''' Returns the whole response body as text, or the string "False" if reading or decoding fails.
+    ''' </summary>
+    Public Function Download(ByVal strURL As String) As String
+        Dim wrRq As HttpWebRequest = DirectCast(WebRequest.Create(strURL), HttpWebRequest)
+        Dim wrResp As HttpWebResponse = DirectCast(wrRq.GetResponse(), HttpWebResponse)
+        Dim intBuffSize As Integer = 1024
+        Dim arrBuff(intBuffSize + 1) As Char
+        Dim intReadCount As Integer = 0
+        Dim strPath As String
+        Dim intLenLeft As Long
+        Dim sr As IO.StreamReader
+        Try
+            wrRq.AllowAutoRedirect = True
+            strPath = wrResp.ResponseUri.AbsolutePath
+            intLenLeft = wrResp.ContentLength
+            ' ASCII decoding turns every non-ASCII byte into a question mark.
+            sr = New IO.StreamReader(wrResp.GetResponseStream(), Text.Encoding.ASCII)
+            intReadCount = sr.Read(arrBuff, 0, intBuffSize)
+            Dim strResults As String = ""
+            ' Read returns 0 only at end of stream, which ends the loop.
+            Do While intReadCount > 0
+                strResults &= New [String](arrBuff, 0, intReadCount)
+                intLenLeft -= intReadCount
+                intReadCount = sr.Read(arrBuff, 0, intBuffSize)
+            Loop
+            Return strResults
+        Catch ex As Exception
+            Return CStr(False)
+        End Try
+    End Function
+
+End Module
