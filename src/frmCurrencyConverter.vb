@@ -885,10 +885,14 @@ Public Class frmCurrencyConverter
     Private Sub NotifyIcon_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon.MouseDoubleClick
 
         If Me.Visible = False Then
-            Me.Visible = True
-            ' The form was hidden while minimized, so without restoring the state it would come
-            ' back minimized.
+            ' The form was hidden while minimized, so its state is restored before it is shown: shown
+            ' minimized, Resize would hide it again. Under Mono the window manager confirms the
+            ' restored state a moment later.
             Me.WindowState = FormWindowState.Normal
+            Do While Me.WindowState = FormWindowState.Minimized
+                Application.DoEvents()
+            Loop
+            Me.Visible = True
         Else
             Me.Visible = False
         End If
@@ -977,7 +981,7 @@ Public Class frmCurrencyConverter
 
         ' The time is written as text in the current culture's format, and Disclaimer shows it
         ' exactly as stored.
-        objReg.SetValue("LastUpdate", DateTime.Now(), RegistryValueKind.String)
+        objReg.SetValue("LastUpdate", DateTime.Now().ToString(), RegistryValueKind.String)
 
         grpConvert.Enabled = True
         objProgress.Value = 0

@@ -34,6 +34,9 @@ Module modDownload
             Return strResults
         Catch ex As Exception
             Return CStr(False)
+        Finally
+            ' Closing the response also closes its stream and frees the connection for the next call.
+            wrResp.Close()
         End Try
     End Function
 

@@ -1,0 +1,75 @@
+Public Class ConvertTests
+
+    Private Shared Sub Choose(ByVal main As frmCurrencyConverter, ByVal strFrom As String, ByVal strTo As String, ByVal strAmount As String)
+        main.objFrom.SelectedIndex = main.objFrom.FindStringExact(strFrom)
+        main.objTo.SelectedIndex = main.objTo.FindStringExact(strTo)
+        main.objAmount.Text = strAmount
+    End Sub
+
+    <Fact>
+    Public Sub OfflineConvertGoesThroughTheUsdCache()
+        App.Key().SetValue("EUR", "0.9")
+        App.Key().SetValue("GBP", "0.8")
+        App.Run(Sub(main)
+                    Choose(main, "EUR Euro", "GBP Britain", "100")
+                    main.butConvert.PerformClick()
+                    Assert.Equal("88.89", main.objResult.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OfflineConvertCountsABlankAmountOrAMissingRateAsZero()
+        App.Key().SetValue("EUR", "0.9")
+        App.Key().SetValue("GBP", "0.8")
+        App.Run(Sub(main)
+                    Choose(main, "EUR Euro", "GBP Britain", "")
+                    main.butConvert.PerformClick()
+                    Assert.Equal("0.00", main.objResult.Text)
+                    Choose(main, "AFN Afghanistan, Afghani", "GBP Britain", "100")
+                    main.butConvert.PerformClick()
+                    Assert.Equal("0.00", main.objResult.Text)
+                    Choose(main, "EUR Euro", "AFN Afghanistan, Afghani", "100")
+                    main.butConvert.PerformClick()
+                    Assert.Equal("0.00", main.objResult.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OnlineConvertUsesTheLiveRateEveryTime()
+        App.Key().SetValue("Internet", 1, RegistryValueKind.DWord)
+        App.Run(Sub(main)
+                    Choose(main, "EUR Euro", "USD America", "250")
+                    For i As Integer = 1 To 3
+                        main.objResult.Text = ""
+                        main.butConvert.PerformClick()
+                        ' rates.txt: 1 USD = 0.92 EUR, so 1 EUR = 1.0869565 USD.
+                        Assert.Equal("271.74", main.objResult.Text)
+                        Assert.Equal("Ready", main.objStatus.Text)
+                        Assert.True(main.grpConvert.Enabled)
+                    Next
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CacheRefreshStoresEveryRateForOfflineUse()
+        Dim dicRates As New Dictionary(Of String, Double)
+        For Each strLine As String In IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rates.txt"))
+            dicRates(strLine.Split(" "c)(0)) = Val(strLine.Split(" "c)(1))
+        Next
+        App.Run(Sub(main)
+                    main.mnuCache.PerformClick()
+                    For Each strCode As String In lstCurr
+                        Assert.Equal(dicRates(strCode), Val(App.Key().GetValue(strCode)))
+                    Next
+                    Assert.Equal(170, lstCurr.Count)
+                    Assert.NotNull(App.Key().GetValue("LastUpdate"))
+                    Assert.Equal(0, main.objProgress.Value)
+                    Assert.Equal("Ready", main.objStatus.Text)
+
+                    Choose(main, "EUR Euro", "GBP Britain", "100")
+                    main.butConvert.PerformClick()
+                    Assert.Equal(Format(100 / dicRates("EUR") * dicRates("GBP"), "###,###,##0.00"), main.objResult.Text)
+                End Sub)
+    End Sub
+
+End Class
