@@ -10,7 +10,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub butOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOK.Click
-        ' Disposing closes the window for good; show a new frmAbout next time.
-        Dispose()
+        ' Close ends ShowDialog and gives the main window back; each open shows a new frmAbout.
+        Close()
     End Sub
 End Class

@@ -34,9 +34,9 @@ Public Class frmSettings
         ' booInternet is updated together with the registry, so the value in memory matches what
         ' was just saved without reading the key again.
         booInternet = chkInternet.Checked
-        ' Dispose closes and releases the form, so every open of the settings dialog starts from a
-        ' new instance. That new instance runs Load again and rereads the registry.
-        Me.Dispose()
+        ' Close ends ShowDialog and gives the main window back. Every open of the settings dialog
+        ' starts from a new instance, which runs Load again and rereads the registry.
+        Me.Close()
     End Sub
 
     ''' <summary>

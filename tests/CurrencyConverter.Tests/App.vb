@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 
 ''' <summary>
@@ -54,11 +53,5 @@ Friend Module App
 
     Friend Function Key() As RegistryKey
         Return Registry.CurrentUser.CreateSubKey("Software\CurrencyConverter")
-    End Function
-
-    ''' <summary>Whether the window manager lets the form take input (a modal dialog disables its owner).</summary>
-    Friend Function TakesInput(ByVal form As Form) As Boolean
-        Dim xplat As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
-        Return CBool(xplat.GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, New Object() {form.Handle}))
     End Function
 End Module
