@@ -1,19 +1,21 @@
 Public Class ConvertTests
 
-    Private Shared Sub Choose(ByVal main As frmCurrencyConverter, ByVal strFrom As String, ByVal strTo As String, ByVal strAmount As String)
+    ''' <summary>Chooses the pair and amount, clicks Convert and returns the result shown.</summary>
+    Private Shared Function Converted(ByVal main As frmCurrencyConverter, ByVal strFrom As String, ByVal strTo As String, ByVal strAmount As String) As String
         main.objFrom.SelectedIndex = main.objFrom.FindStringExact(strFrom)
         main.objTo.SelectedIndex = main.objTo.FindStringExact(strTo)
         main.objAmount.Text = strAmount
-    End Sub
+        main.objResult.Text = ""
+        main.butConvert.PerformClick()
+        Return main.objResult.Text
+    End Function
 
     <Fact>
     Public Sub OfflineConvertGoesThroughTheUsdCache()
         App.Key().SetValue("EUR", "0.9")
         App.Key().SetValue("GBP", "0.8")
         App.Run(Sub(main)
-                    Choose(main, "EUR Euro", "GBP Britain", "100")
-                    main.butConvert.PerformClick()
-                    Assert.Equal("88.89", main.objResult.Text)
+                    Assert.Equal("88.89", Converted(main, "EUR Euro", "GBP Britain", "100"))
                 End Sub)
     End Sub
 
@@ -22,15 +24,9 @@ Public Class ConvertTests
         App.Key().SetValue("EUR", "0.9")
         App.Key().SetValue("GBP", "0.8")
         App.Run(Sub(main)
-                    Choose(main, "EUR Euro", "GBP Britain", "")
-                    main.butConvert.PerformClick()
-                    Assert.Equal("0.00", main.objResult.Text)
-                    Choose(main, "AFN Afghanistan, Afghani", "GBP Britain", "100")
-                    main.butConvert.PerformClick()
-                    Assert.Equal("0.00", main.objResult.Text)
-                    Choose(main, "EUR Euro", "AFN Afghanistan, Afghani", "100")
-                    main.butConvert.PerformClick()
-                    Assert.Equal("0.00", main.objResult.Text)
+                    Assert.Equal("0.00", Converted(main, "EUR Euro", "GBP Britain", ""))
+                    Assert.Equal("0.00", Converted(main, "AFN Afghanistan, Afghani", "GBP Britain", "100"))
+                    Assert.Equal("0.00", Converted(main, "EUR Euro", "AFN Afghanistan, Afghani", "100"))
                 End Sub)
     End Sub
 
@@ -38,12 +34,9 @@ Public Class ConvertTests
     Public Sub OnlineConvertUsesTheLiveRateEveryTime()
         App.Key().SetValue("Internet", 1, RegistryValueKind.DWord)
         App.Run(Sub(main)
-                    Choose(main, "EUR Euro", "USD America", "250")
                     For i As Integer = 1 To 3
-                        main.objResult.Text = ""
-                        main.butConvert.PerformClick()
                         ' rates.txt: 1 USD = 0.92 EUR, so 1 EUR = 1.0869565 USD.
-                        Assert.Equal("271.74", main.objResult.Text)
+                        Assert.Equal("271.74", Converted(main, "EUR Euro", "USD America", "250"))
                         Assert.Equal("Ready", main.objStatus.Text)
                         Assert.True(main.grpConvert.Enabled)
                     Next
@@ -66,9 +59,7 @@ Public Class ConvertTests
                     Assert.Equal(0, main.objProgress.Value)
                     Assert.Equal("Ready", main.objStatus.Text)
 
-                    Choose(main, "EUR Euro", "GBP Britain", "100")
-                    main.butConvert.PerformClick()
-                    Assert.Equal(Format(100 / dicRates("EUR") * dicRates("GBP"), "###,###,##0.00"), main.objResult.Text)
+                    Assert.Equal(Format(100 / dicRates("EUR") * dicRates("GBP"), "###,###,##0.00"), Converted(main, "EUR Euro", "GBP Britain", "100"))
                 End Sub)
     End Sub
 
