@@ -7,6 +7,8 @@ Imports Microsoft.Win32
 Public Class frmCurrencyConverter
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        'Take the icon out of the tray first: left there, it keeps Mono's X connection busy and the program never ends
+        NotifyIcon.Visible = False
         Me.Dispose()
     End Sub
 

@@ -46,7 +46,7 @@ Public Class ConvertTests
     <Fact>
     Public Sub CacheRefreshStoresEveryRateForOfflineUse()
         Dim dicRates As New Dictionary(Of String, Double)
-        For Each strLine As String In IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rates.txt"))
+        For Each strLine As String In IO.File.ReadAllLines(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ConvertTests).Assembly.Location), "rates.txt"))
             dicRates(strLine.Split(" "c)(0)) = Val(strLine.Split(" "c)(1))
         Next
         App.Run(Sub(main)
