@@ -32,6 +32,7 @@ Public Class frmCurrencyConverter
             intTo = objReg.GetValue("To")
             ' booInternet is read before Disclaimer runs, so the notice matches the saved mode.
             booInternet = objReg.GetValue("Internet")
+            objReg.Close()
         Catch ex As Exception
         End Try
 
@@ -848,8 +849,14 @@ Public Class frmCurrencyConverter
             grpConvert.Enabled = False
             strDynamic = Download("http://www.xe.com/ucc/convert.cgi?Amount=1&From=" & strStatic & "&To=" & strTo)
             ' Drops everything before the first "1 " followed by the source code, so the page must
-            ' contain that marker before the rate. InStr returns 0 when the marker is absent, and
-            ' Mid does not accept a start of 0.
+            ' contain that marker before the rate. Without it (no rate on the page, or "False" from
+            ' a failed download) the result is cleared and the group given back.
+            If InStr(strDynamic, "1 " & strStatic) = 0 Then
+                objResult.Text = ""
+                objStatus.Text = "Rate not found"
+                grpConvert.Enabled = True
+                Exit Sub
+            End If
             strDynamic = Mid(strDynamic, InStr(strDynamic, "1 " & strStatic))
             ' Mid counts from 1, and the text now starts at the marker "1 XXX = ", which is 8
             ' characters long, so character 9 is the first digit of the rate. The rate is always
@@ -866,8 +873,9 @@ Public Class frmCurrencyConverter
         Else
             objReg = Registry.CurrentUser.OpenSubKey("Software", True)
             ' CreateSubKey makes the key on first use and leaves an existing key alone. Its return
-            ' value is not kept, so the next line reopens the key writable.
-            objReg.CreateSubKey("CurrencyConverter")
+            ' value is closed unused, so the key is reopened writable below.
+            objReg.CreateSubKey("CurrencyConverter").Close()
+            objReg.Close()
             objReg = Registry.CurrentUser.OpenSubKey("Software\CurrencyConverter", True)
             ' Every cached rate is in units per one USD. Dividing the amount by the source rate
             ' gives USD, and multiplying by the target rate gives the result. For example, 100 EUR
@@ -876,6 +884,7 @@ Public Class frmCurrencyConverter
             ' point, and Val reads both back unchanged.
             strDynamic = Str(Val(objAmount.Text) / Val(objReg.GetValue(strStatic)))
             strDynamic = Str(Val(strDynamic) * Val(objReg.GetValue(strTo)))
+            objReg.Close()
             objResult.Text = Format(Val(strDynamic), "###,###,##0.00")
         End If
 
@@ -944,6 +953,7 @@ Public Class frmCurrencyConverter
         Dim strDefault As String = "USD" 'This will be a standard set of exchange rates
         Dim strDynamic As String
         Dim strSaveAs As String
+        Dim booRefreshed As Boolean = False
 
         objStatus.Text = "Updating exchange rates"
         ' The maximum equals the loop count, so incrementing once per code ends exactly at
@@ -955,7 +965,8 @@ Public Class frmCurrencyConverter
         grpConvert.Enabled = False
 
         objReg = Registry.CurrentUser.OpenSubKey("Software", True)
-        objReg.CreateSubKey("CurrencyConverter")
+        objReg.CreateSubKey("CurrencyConverter").Close()
+        objReg.Close()
 
         objReg = Registry.CurrentUser.OpenSubKey("Software\CurrencyConverter", True)
 
@@ -966,13 +977,18 @@ Public Class frmCurrencyConverter
             ' Every rate is fetched against the fixed USD base, one request per code. The offline
             ' path can then convert any pair through USD with one division and one multiplication.
             strDynamic = Download("http://www.xe.com/ucc/convert.cgi?Amount=1&From=" & strDefault & "&To=" & strSaveAs)
-            strDynamic = Mid(strDynamic, InStr(strDynamic, "1 " & strDefault))
-            ' This uses the same slicing as the Convert button: the number starts 8 characters
-            ' after the "1 USD" marker and is cut to 8 characters.
-            strDynamic = Mid(strDynamic, 9, 8)
-            ' Each value is named by its currency code and stored as the sliced text, so it holds
-            ' units of that currency per one USD.
-            objReg.SetValue(strCurr, strDynamic, RegistryValueKind.String)
+            ' A page without the "1 USD" marker (no rate for this code, or "False" from a failed
+            ' download) is passed over, and the code keeps the rate it had.
+            If InStr(strDynamic, "1 " & strDefault) > 0 Then
+                strDynamic = Mid(strDynamic, InStr(strDynamic, "1 " & strDefault))
+                ' This uses the same slicing as the Convert button: the number starts 8 characters
+                ' after the "1 USD" marker and is cut to 8 characters.
+                strDynamic = Mid(strDynamic, 9, 8)
+                ' Each value is named by its currency code and stored as the sliced text, so it
+                ' holds units of that currency per one USD.
+                objReg.SetValue(strCurr, strDynamic, RegistryValueKind.String)
+                booRefreshed = True
+            End If
 
             'Increment  progress bar
             objProgress.Value += 1
@@ -982,8 +998,9 @@ Public Class frmCurrencyConverter
         Next
 
         ' The time is written as text in the current culture's format, and Disclaimer shows it
-        ' exactly as stored.
-        objReg.SetValue("LastUpdate", DateTime.Now().ToString(), RegistryValueKind.String)
+        ' exactly as stored. A refresh that got no rate at all leaves the old time in place.
+        If booRefreshed Then objReg.SetValue("LastUpdate", DateTime.Now().ToString(), RegistryValueKind.String)
+        objReg.Close()
 
         grpConvert.Enabled = True
         objProgress.Value = 0
@@ -1003,10 +1020,12 @@ Public Class frmCurrencyConverter
         objReg = Registry.CurrentUser.OpenSubKey("Software", True)
         ' Creating the key first makes the reopen below return a key rather than Nothing on a
         ' first run.
-        objReg.CreateSubKey("CurrencyConverter")
+        objReg.CreateSubKey("CurrencyConverter").Close()
+        objReg.Close()
 
         objReg = Registry.CurrentUser.OpenSubKey("Software\CurrencyConverter", True)
         strDate = objReg.GetValue("LastUpdate")
+        objReg.Close()
 
         If booInternet = True Then
             lblDisclaimer.Text = "Values are based on the current mid market rate. Please check with your broker or bank for up to the second exchange rates."

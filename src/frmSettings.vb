@@ -14,9 +14,10 @@ Public Class frmSettings
         ' The key is opened writable because CreateSubKey needs write access to its parent.
         rkAccess = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software", True)
         ' CreateSubKey returns the existing key when one is already there, so repeated saves do
-        ' not fail or reset the other values. Its returned key is discarded, which is why the key
-        ' is opened again on the next line.
-        rkAccess.CreateSubKey("CurrencyConverter")
+        ' not fail or reset the other values. Its returned key is closed unused, which is why the
+        ' key is opened again below.
+        rkAccess.CreateSubKey("CurrencyConverter").Close()
+        rkAccess.Close()
         rkAccess = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\CurrencyConverter", True)
 
         ' The saved value is the position in the list, not the currency code. Inserting or
@@ -30,6 +31,7 @@ Public Class frmSettings
         ' A Boolean written as DWord is converted to an integer, so True is stored as 1 and False
         ' as 0. On load, any nonzero DWord converts back to True.
         rkAccess.SetValue("Internet", chkInternet.Checked, Microsoft.Win32.RegistryValueKind.DWord)
+        rkAccess.Close()
 
         ' booInternet is updated together with the registry, so the value in memory matches what
         ' was just saved without reading the key again.
@@ -58,6 +60,7 @@ Public Class frmSettings
             intFrom = rkAccess.GetValue("From")
             intTo = rkAccess.GetValue("To")
             booInternet = rkAccess.GetValue("Internet")
+            rkAccess.Close()
         Catch ex As Exception
 
         End Try

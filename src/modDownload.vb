@@ -6,11 +6,12 @@ Imports System.Net
 Module modDownload
 
     ''' <summary>
-    ''' Returns the whole response body as text, or the string "False" if reading or decoding fails.
+    ''' Returns the whole response body as text, or the string "False" if the request, reading or
+    ''' decoding fails.
     ''' </summary>
     Public Function Download(ByVal strURL As String) As String
         Dim wrRq As HttpWebRequest = DirectCast(WebRequest.Create(strURL), HttpWebRequest)
-        Dim wrResp As HttpWebResponse = DirectCast(wrRq.GetResponse(), HttpWebResponse)
+        Dim wrResp As HttpWebResponse = Nothing
         Dim intBuffSize As Integer = 1024
         Dim arrBuff(intBuffSize + 1) As Char
         Dim intReadCount As Integer = 0
@@ -18,6 +19,7 @@ Module modDownload
         Dim intLenLeft As Long
         Dim sr As IO.StreamReader
         Try
+            wrResp = DirectCast(wrRq.GetResponse(), HttpWebResponse)
             wrRq.AllowAutoRedirect = True
             strPath = wrResp.ResponseUri.AbsolutePath
             intLenLeft = wrResp.ContentLength
@@ -36,7 +38,7 @@ Module modDownload
             Return CStr(False)
         Finally
             ' Closing the response also closes its stream and frees the connection for the next call.
-            wrResp.Close()
+            If wrResp IsNot Nothing Then wrResp.Close()
         End Try
     End Function
 

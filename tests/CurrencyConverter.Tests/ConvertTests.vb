@@ -1,3 +1,5 @@
+Imports System.Net
+
 Public Class ConvertTests
 
     ''' <summary>Chooses the pair and amount, clicks Convert and returns the result shown.</summary>
@@ -40,6 +42,40 @@ Public Class ConvertTests
                         Assert.Equal("Ready", main.objStatus.Text)
                         Assert.True(main.grpConvert.Enabled)
                     Next
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OnlineConvertWithNoRateSaysSoAndGivesTheGroupBack()
+        App.Key().SetValue("Internet", 1, RegistryValueKind.DWord)
+        App.Run(Sub(main)
+                    ' Nothing listens on port 1: the look-up fails as with no network.
+                    WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:1")
+                    main.objResult.Text = "1.00"
+                    main.butConvert.PerformClick()
+                    Assert.Equal("", main.objResult.Text)
+                    Assert.Equal("Rate not found", main.objStatus.Text)
+                    Assert.True(main.grpConvert.Enabled)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CacheRefreshPassesOverARateItCannotGetAndKeepsLastUpdateWhenItGetsNone()
+        App.Key().SetValue("XXX", "0.5")
+        App.Run(Sub(main)
+                    ' A code the rates page does not quote, ahead of all the others.
+                    lstCurr.Insert(0, "XXX")
+                    main.mnuCache.PerformClick()
+                    Assert.Equal("0.5", App.Key().GetValue("XXX"))
+                    Assert.NotNull(App.Key().GetValue(lstCurr.Last()))
+                    Assert.NotNull(App.Key().GetValue("LastUpdate"))
+                    Assert.True(main.grpConvert.Enabled)
+
+                    App.Key().DeleteValue("LastUpdate")
+                    WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:1")
+                    main.mnuCache.PerformClick()
+                    Assert.Null(App.Key().GetValue("LastUpdate"))
+                    Assert.True(main.grpConvert.Enabled)
                 End Sub)
     End Sub
 
