@@ -15,14 +15,10 @@ Module modDownload
         Dim intBuffSize As Integer = 1024
         Dim arrBuff(intBuffSize + 1) As Char
         Dim intReadCount As Integer = 0
-        Dim strPath As String
-        Dim intLenLeft As Long
         Dim sr As IO.StreamReader
         Try
             wrResp = DirectCast(wrRq.GetResponse(), HttpWebResponse)
             wrRq.AllowAutoRedirect = True
-            strPath = wrResp.ResponseUri.AbsolutePath
-            intLenLeft = wrResp.ContentLength
             ' ASCII decoding turns every non-ASCII byte into a question mark.
             sr = New IO.StreamReader(wrResp.GetResponseStream(), Text.Encoding.ASCII)
             intReadCount = sr.Read(arrBuff, 0, intBuffSize)
@@ -30,12 +26,11 @@ Module modDownload
             ' Read returns 0 only at end of stream, which ends the loop.
             Do While intReadCount > 0
                 strResults &= New [String](arrBuff, 0, intReadCount)
-                intLenLeft -= intReadCount
                 intReadCount = sr.Read(arrBuff, 0, intBuffSize)
             Loop
             Return strResults
         Catch ex As Exception
-            Return CStr(False)
+            Return "False"
         Finally
             ' Closing the response also closes its stream and frees the connection for the next call.
             If wrResp IsNot Nothing Then wrResp.Close()
