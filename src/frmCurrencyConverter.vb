@@ -835,7 +835,7 @@ Public Class frmCurrencyConverter
     ''' </summary>
     Private Sub butConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butConvert.Click
 
-        Dim strStatic As String = Mid(objFrom.Text, 1, 3)
+        Dim strFrom As String = Mid(objFrom.Text, 1, 3)
         Dim strDynamic As String
         Dim strTo As String = Mid(objTo.Text, 1, 3)
         Dim objReg As RegistryKey
@@ -847,17 +847,17 @@ Public Class frmCurrencyConverter
             ' Lets the status text paint before the blocking download starts.
             Application.DoEvents()
             grpConvert.Enabled = False
-            strDynamic = Download("http://www.xe.com/ucc/convert.cgi?Amount=1&From=" & strStatic & "&To=" & strTo)
+            strDynamic = Download("http://www.xe.com/ucc/convert.cgi?Amount=1&From=" & strFrom & "&To=" & strTo)
             ' Drops everything before the first "1 " followed by the source code, so the page must
             ' contain that marker before the rate. Without it (no rate on the page, or "False" from
             ' a failed download) the result is cleared and the group given back.
-            If InStr(strDynamic, "1 " & strStatic) = 0 Then
+            If InStr(strDynamic, "1 " & strFrom) = 0 Then
                 objResult.Text = ""
                 objStatus.Text = "Rate not found"
                 grpConvert.Enabled = True
                 Exit Sub
             End If
-            strDynamic = Mid(strDynamic, InStr(strDynamic, "1 " & strStatic))
+            strDynamic = Mid(strDynamic, InStr(strDynamic, "1 " & strFrom))
             ' Mid counts from 1, and the text now starts at the marker "1 XXX = ", which is 8
             ' characters long, so character 9 is the first digit of the rate. The rate is always
             ' cut to 8 characters. For example, "1 EUR = 1.087654 USD" gives "1.087654". A longer
@@ -882,7 +882,7 @@ Public Class frmCurrencyConverter
             ' with EUR 0.9 and GBP 0.8 gives 100 / 0.9 = 111.11 USD, then 111.11 * 0.8 = 88.89
             ' GBP. Str writes a leading space for positive numbers and a period as the decimal
             ' point, and Val reads both back unchanged.
-            strDynamic = Str(Val(objAmount.Text) / Val(objReg.GetValue(strStatic)))
+            strDynamic = Str(Val(objAmount.Text) / Val(objReg.GetValue(strFrom)))
             strDynamic = Str(Val(strDynamic) * Val(objReg.GetValue(strTo)))
             objReg.Close()
             objResult.Text = Format(Val(strDynamic), "###,###,##0.00")
