@@ -950,9 +950,8 @@ Public Class frmCurrencyConverter
     Private Sub mnuCache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCache.Click
 
         Dim objReg As RegistryKey
-        Dim strDefault As String = "USD" 'This will be a standard set of exchange rates
+        Dim strBase As String = "USD" 'This will be a standard set of exchange rates
         Dim strDynamic As String
-        Dim strSaveAs As String
         Dim booRefreshed As Boolean = False
 
         objStatus.Text = "Updating exchange rates"
@@ -973,14 +972,13 @@ Public Class frmCurrencyConverter
         ' This walks lstCurr, not the combo lists, so only codes in lstCurr are written to the
         ' cache.
         For Each strCurr As String In lstCurr
-            strSaveAs = strCurr
             ' Every rate is fetched against the fixed USD base, one request per code. The offline
             ' path can then convert any pair through USD with one division and one multiplication.
-            strDynamic = Download("http://www.xe.com/ucc/convert.cgi?Amount=1&From=" & strDefault & "&To=" & strSaveAs)
+            strDynamic = Download("http://www.xe.com/ucc/convert.cgi?Amount=1&From=" & strBase & "&To=" & strCurr)
             ' A page without the "1 USD" marker (no rate for this code, or "False" from a failed
             ' download) is passed over, and the code keeps the rate it had.
-            If InStr(strDynamic, "1 " & strDefault) > 0 Then
-                strDynamic = Mid(strDynamic, InStr(strDynamic, "1 " & strDefault))
+            If InStr(strDynamic, "1 " & strBase) > 0 Then
+                strDynamic = Mid(strDynamic, InStr(strDynamic, "1 " & strBase))
                 ' This uses the same slicing as the Convert button: the number starts 8 characters
                 ' after the "1 USD" marker and is cut to 8 characters.
                 strDynamic = Mid(strDynamic, 9, 8)
